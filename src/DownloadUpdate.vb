@@ -11,7 +11,7 @@ Imports System.Text
 
 
 Public Class DownloadUpdate
-    Public SOAPSyncURL As String = "https://secure.example/SOAPLive/Securei2Service.asmx"
+    Public SOAPSyncURL As String = My.Settings.DrariTra_Securei2Service_Securei2WebService
     Private sPT1 As String = "<PART1_PLACEHOLDER>"
     Private sPT2 As String = "<PART2_PLACEHOLDER>"
     Private sPT3 As String = "<PART3_PLACEHOLDER>"
@@ -22,7 +22,7 @@ Public Class DownloadUpdate
     Public Function DownloadUpdate(Optional UseBeta As Boolean = False) As Boolean
         Try
             Dim sResponse As String = ""
-            Dim oFTP As New FTP("upgrades.example", "", "<FTP_USER>", "<FTP_PASSWORD>", 21, True, "Update " & My.Settings.ProductName, "Download Update Tools", Nothing)
+            Dim oFTP As New FTP(My.Settings.UpdateFTPHost, "", "<FTP_USER>", "<FTP_PASSWORD>", 21, True, "Update " & My.Settings.ProductName, "Download Update Tools", Nothing)
             Dim sBeta As String = ""
             If UseBeta = True Then
                 sBeta = "/beta"

@@ -22,7 +22,7 @@ Public Class GoogleRankChecker
     Private RankListIndex As Integer = 0
     Private WithEvents IE As InternetExplorer = New InternetExplorer
     Private Links As New Collection
-    Private SOAPURL As String = "https://secure.dorvavo.com/VMLSOAPDev/BrowserSettingsLive.asmx"
+    Private SOAPURL As String = My.Settings.DrariTra_SecureBrowserServiceLive_Browser_x0020_Settings_x0020_Service
     Private bFinishedRanking As Boolean = False
     Private bRankingStarted As Boolean = False
 
@@ -152,7 +152,7 @@ Public Class GoogleRankChecker
     Private Function GetGoogleLinks() As Integer
         Dim RankNumber As Integer = 0
         Links.Clear()
-        Dim doc As HTMLDocument = CType(IE.Document, HTMLDocument)
+        Dim doc As mshtml.HTMLDocument = CType(IE.Document, mshtml.HTMLDocument)
         dtrRankList.GoogleURL = doc.url
         Dim Listings As HTMLDivElement = CType(doc.getElementById(dtrRankList.LinkDiv), HTMLDivElement)
         Try

@@ -46,7 +46,7 @@ Partial Class ShowProgress
         '
         Me.pbIcon.BackColor = System.Drawing.Color.Transparent
         Me.pbIcon.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
-        Me.pbIcon.Image = My.Resources.Resources.FenroRex2Icon256
+        Me.pbIcon.Image = My.Resources.Resources.ProGoldi2Icon256
         Me.pbIcon.Location = New System.Drawing.Point(13, 11)
         Me.pbIcon.Name = "pbIcon"
         Me.pbIcon.Size = New System.Drawing.Size(48, 48)
