@@ -34,6 +34,8 @@ Public Class MainMenu
     Dim LastRankCheck As Date = #1/1/1980 8:00:00 AM#
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time ShowInTaskbar re-creates the window: start only once.
+        If sAppVersion <> "" Then Exit Sub
 
         sAppVersion = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor.ToString("00") & "." & _
                                        My.Application.Info.Version.Build.ToString("00") & "." & My.Application.Info.Version.Revision.ToString("00")
@@ -55,7 +57,8 @@ Public Class MainMenu
 
             Dim Command As String
             Command = Interaction.Command()
-            ProcessArgs(Command.ToLower)
+            ' Runs once Show has ended, as a window hidden while it is being shown appears anyway.
+            Me.BeginInvoke(New Action(Of String)(AddressOf ProcessArgs), Command.ToLower)
 
             GlobalSettings.StartBrowserAt = Now
 
@@ -175,9 +178,9 @@ Public Class MainMenu
     End Sub
 
     Public Sub HideMe()
-        Me.Visible = False
         Me.ShowInTaskbar = False
         Me.WindowState = FormWindowState.Minimized
+        Me.Visible = False
     End Sub
 
     Public Sub ShowMe()

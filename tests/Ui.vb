@@ -1,4 +1,5 @@
 Imports System.Configuration
+Imports System.Diagnostics
 Imports System.Reflection
 Imports System.Threading
 
@@ -54,12 +55,34 @@ Public Module Ui
                       Finally
                           oTimers.ForEach(Sub(t) t.Dispose())
                           oTimers.Clear()
+                          ' Takes the quit message that Application.Exit leaves, so the next test's windows open.
+                          Application.DoEvents()
                           oDone.Set()
                       End Try
                   End Sub)
         If Not oDone.WaitOne(Seconds * 1000) Then Throw New TimeoutException("The window test did not end in " & Seconds & " s.")
         If oError IsNot Nothing Then Throw New Exception(oError.ToString, oError)
     End Sub
+
+    ''' <summary>Waits, without pumping, until Condition holds; False when the time runs out.</summary>
+    Public Function Wait(ByVal Condition As Func(Of Boolean), ByVal Seconds As Double) As Boolean
+        Dim EndTime As Date = Now.AddSeconds(Seconds)
+        Do Until Condition()
+            If Now > EndTime Then Return False
+            Thread.Sleep(200)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>What an X11 tool (xwininfo, x11-utils) prints about the display.</summary>
+    Public Function X11(ByVal Tool As String, ByVal Arguments As String) As String
+        Dim oInfo As New ProcessStartInfo(Tool, Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Using oTool As Process = Process.Start(oInfo)
+            Dim sOut As String = oTool.StandardOutput.ReadToEnd
+            oTool.WaitForExit()
+            Return sOut
+        End Using
+    End Function
 
     ''' <summary>Pumps this thread's messages until Condition holds; False when the time runs out.</summary>
     Public Function PumpUntil(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Double = 30) As Boolean

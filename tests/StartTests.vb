@@ -1,0 +1,68 @@
+Imports System.Diagnostics
+Imports DrariTra
+
+Public Class StartTests
+
+    Public Sub New()
+        Ui.UseStandIns()
+    End Sub
+
+    <Fact>
+    Public Sub ShowOpensTheMainMenuWindow()
+        Using oProgram As Process = Process.Start(New ProcessStartInfo("mono", "DrariTra.exe /show") With {.UseShellExecute = False})
+            Try
+                Assert.True(Ui.Wait(Function() Ui.X11("xwininfo", "-name ""Main Menu""").Contains("IsViewable"), 30))
+            Finally
+                oProgram.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StartsInTheTrayChecksRanksAfterTheTimerAndEndsOnExit()
+        Ui.RunOnUi(Sub()
+                       Dim oMessages As List(Of String) = Ui.AnswerMessageBoxes()
+                       Global.DrariTra.My.MySettings.Default.NORVOVIOUserName = "agent1"
+                       Global.DrariTra.My.MySettings.Default.NORVOVIOPassword = "oak-and-elm"
+                       Dim f As New MainMenu
+                       f.Show()
+                       Assert.True(Ui.PumpUntil(Function() Not f.Visible, 10))
+                       Assert.False(f.ShowInTaskbar)
+                       Assert.Equal("HomeSearch Rank Checker is idle.", f.niSecurei2.Text)
+                       Assert.True(Ui.PumpUntil(Function() f.niSecurei2.Text.Contains("Checking"), 10))
+                       Assert.True(Ui.PumpUntil(Function() f.niSecurei2.Text.EndsWith("idle."), 60), String.Join("; ", oMessages))
+
+
+                       ' The close box only hides the window; Exit ends the program.
+                       f.ShowMe()
+                       f.Close()
+                       Assert.False(f.IsDisposed)
+                       Assert.False(f.Visible)
+                       f.cmExit.PerformClick()
+                       Assert.True(f.IsDisposed)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NoConnectionIsToldAndTheProgramEnds()
+        Dim oSettings As Global.DrariTra.My.MySettings = Global.DrariTra.My.MySettings.Default
+        Dim sService As String = oSettings.DrariTra_Securei2Service_Securei2WebService
+        oSettings("DrariTra_Securei2Service_Securei2WebService") = "http://localhost:9/Securei2Service.asmx"
+        Try
+            Ui.RunOnUi(Sub()
+                           Dim oMessages As List(Of String) = Ui.AnswerMessageBoxes()
+                           Dim f As New MainMenu
+                           Try
+                               f.Show()
+                           Catch ex As ObjectDisposedException
+                               ' Load ended the program, so Show finds its window gone.
+                           End Try
+                           Assert.Equal("HomeSearch Rank Checker needs an internet connection to check ranking.", Assert.Single(oMessages))
+                           Assert.True(f.IsDisposed)
+                       End Sub)
+        Finally
+            oSettings("DrariTra_Securei2Service_Securei2WebService") = sService
+        End Try
+    End Sub
+
+End Class
