@@ -9,7 +9,7 @@ Public Class SearchParser
         Dim sState As String = ""
         Dim sCity As String = ""
         Dim sZip As String = ""
-        Dim sTemp As String = Extensions.Clean(tb.Text, Extensions.LimitTypes.AlphaSpace, "")
+        Dim sTemp As String = Extensions.Clean(tb.Text, Extensions.LimitTypes.Custom, "abcdefghijklmnopqrstuvwxyz0123456789 ")
         If sTemp.Length = 0 Then
             sReply = "http://www.homesearch.example/homes-for-sale/"
         Else

@@ -1,6 +1,7 @@
 Imports System.IO
 Imports DrariTra
 
+<Collection("Windows")>
 Public Class RankTests
 
     Public Sub New()

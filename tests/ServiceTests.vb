@@ -2,6 +2,7 @@ Imports DrariTra
 Imports DrariTra.SecureBrowserServiceLive
 Imports DrariTra.Securei2Service
 
+<Collection("Windows")>
 Public Class ServiceTests
 
     Public Sub New()

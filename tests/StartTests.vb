@@ -1,6 +1,7 @@
 Imports System.Diagnostics
 Imports DrariTra
 
+<Collection("Windows")>
 Public Class StartTests
 
     Public Sub New()

@@ -5,6 +5,16 @@ Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+''' <summary>All the tests share one window thread, ended when the last of them has run.</summary>
+<CollectionDefinition("Windows")>
+Public Class WindowThread
+    Implements ICollectionFixture(Of WindowThread), IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.EndUi()
+    End Sub
+End Class
+
 ''' <summary>
 ''' Runs window tests on a thread of their own, pumps their messages with a time limit, and answers
 ''' the windows that they open.
@@ -28,6 +38,7 @@ Public Module Ui
     Private ReadOnly oWork As New Concurrent.BlockingCollection(Of Action)
     Private oUiThread As Thread
     Private ReadOnly oTimers As New List(Of Windows.Forms.Timer)
+    Private ReadOnly oAnswered As New List(Of Form)
 
     ''' <summary>
     ''' Runs Body on the one window thread of the tests (Mono marshals every WinForms
@@ -37,9 +48,9 @@ Public Module Ui
         If oUiThread Is Nothing Then
             oUiThread = New Thread(Sub()
                                        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
-                                       Do
-                                           oWork.Take()()
-                                       Loop
+                                       For Each oBody As Action In oWork.GetConsumingEnumerable
+                                           oBody()
+                                       Next
                                    End Sub)
             oUiThread.SetApartmentState(ApartmentState.STA)
             oUiThread.IsBackground = True
@@ -55,6 +66,9 @@ Public Module Ui
                       Finally
                           oTimers.ForEach(Sub(t) t.Dispose())
                           oTimers.Clear()
+                          ' Dialogs that the program leaves undisposed would hang Mono's finalizer in GDI+.
+                          oAnswered.ForEach(Sub(f) f.Dispose())
+                          oAnswered.Clear()
                           ' Takes the quit message that Application.Exit leaves, so the next test's windows open.
                           Application.DoEvents()
                           oDone.Set()
@@ -62,6 +76,21 @@ Public Module Ui
                   End Sub)
         If Not oDone.WaitOne(Seconds * 1000) Then Throw New TimeoutException("The window test did not end in " & Seconds & " s.")
         If oError IsNot Nothing Then Throw New Exception(oError.ToString, oError)
+    End Sub
+
+    Public Sub EndUi()
+        ' Finalizes what the program leaves undisposed (its tray icons) while the window thread still
+        ' pumps, since Mono's finalizers hang once the domain unloads.
+        Dim oCollect As New Thread(Sub()
+                                       GC.Collect()
+                                       GC.WaitForPendingFinalizers()
+                                   End Sub)
+        RunOnUi(Sub()
+                    oCollect.Start()
+                    PumpUntil(Function() Not oCollect.IsAlive, 20)
+                End Sub)
+        oWork.CompleteAdding()
+        If oUiThread IsNot Nothing Then oUiThread.Join(10000)
     End Sub
 
     ''' <summary>Waits, without pumping, until Condition holds; False when the time runs out.</summary>
@@ -103,6 +132,7 @@ Public Module Ui
                                     For Each f As T In Application.OpenForms.OfType(Of T).ToList
                                         If f.Visible AndAlso Not f.InvokeRequired AndAlso Not oSeen.Contains(f) Then
                                             oSeen.Add(f)
+                                            oAnswered.Add(f)
                                             Answer(f)
                                         End If
                                     Next
