@@ -31,6 +31,9 @@ Public Class StartTests
                        Assert.False(f.ShowInTaskbar)
                        Assert.Equal("HomeSearch Rank Checker is idle.", f.niSecurei2.Text)
                        Assert.True(Ui.PumpUntil(Function() f.niSecurei2.Text.Contains("Checking"), 10))
+                       f.cmCheckRank.PerformClick()
+                       Assert.True(Ui.PumpUntil(Function() oMessages.Count > 0))
+                       Assert.StartsWith("DorvaVo.com is currently ranking", oMessages(0))
                        Assert.True(Ui.PumpUntil(Function() f.niSecurei2.Text.EndsWith("idle."), 60), String.Join("; ", oMessages))
 
 

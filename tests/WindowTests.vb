@@ -57,13 +57,15 @@ Public Class WindowTests
                        Using f As New MainMenu
                            Dim h As IntPtr = f.Handle
                            Dim Browser As Func(Of Browser) = Function() Application.OpenForms.OfType(Of Browser).FirstOrDefault
+                           ' The browser thread takes one command at a time: wait until it has taken each.
+                           Dim Taken As Func(Of Boolean) = Function() CStr(GetType(MainMenu).GetField("sWBCommand", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)) = ""
                            f.cmOpen.PerformClick()
                            Assert.True(Ui.PumpUntil(Function() Browser() IsNot Nothing AndAlso Not Browser().Visible))
                            Assert.True(Browser().InvokeRequired)
                            f.cmShow.PerformClick()
-                           Assert.True(Ui.PumpUntil(Function() Browser().Visible))
+                           Assert.True(Ui.PumpUntil(Function() Taken() AndAlso Browser().Visible))
                            f.cmHide.PerformClick()
-                           Assert.True(Ui.PumpUntil(Function() Not Browser().Visible))
+                           Assert.True(Ui.PumpUntil(Function() Taken() AndAlso Not Browser().Visible))
                            f.cmClose.PerformClick()
                            Dim tBrowser As Thread = CType(GetType(MainMenu).GetField("tBrowser", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Thread)
                            Assert.True(Ui.PumpUntil(Function() Browser() Is Nothing AndAlso Not tBrowser.IsAlive))
