@@ -63,7 +63,8 @@ Public Module Ui
                           Body()
                       Catch ex As Exception
                           oError = ex
-                      Finally
+                      End Try
+                      Try
                           oTimers.ForEach(Sub(t) t.Dispose())
                           oTimers.Clear()
                           ' Dialogs that the program leaves undisposed would hang Mono's finalizer in GDI+.
@@ -71,8 +72,10 @@ Public Module Ui
                           oAnswered.Clear()
                           ' Takes the quit message that Application.Exit leaves, so the next test's windows open.
                           Application.DoEvents()
-                          oDone.Set()
+                      Catch ex As Exception
+                          If oError Is Nothing Then oError = ex
                       End Try
+                      oDone.Set()
                   End Sub)
         If Not oDone.WaitOne(Seconds * 1000) Then Throw New TimeoutException("The window test did not end in " & Seconds & " s.")
         If oError IsNot Nothing Then Throw New Exception(oError.ToString, oError)
