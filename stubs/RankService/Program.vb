@@ -100,7 +100,7 @@ Module Program
                     CType(dt, IXmlSerializable).ReadXml(oReader)
                 End Using
                 For Each dtr As RankChecker.ListingRanksRow In dt.Rows
-                    File.AppendAllText(sResultsFile, String.Join("|", dtr.ListingID, dtr.GoogleURL, dtr.RankURL, dtr.RankTaro, dtr.RankRealtor, dtr.RankTrulia, dtr.RankZillow, dtr.RankHomes) & vbLf)
+                    File.AppendAllText(sResultsFile, String.Join("|", dtr.ListingID, dtr.GoogleURL, dtr("RankURL"), dtr.RankTaro, dtr.RankRealtor, dtr.RankTrulia, dtr.RankZillow, dtr.RankHomes) & vbLf)
                 Next
                 oResult = True
             Case Else
