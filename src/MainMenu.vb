@@ -87,7 +87,7 @@ Public Class MainMenu
     End Sub
 
     Private Sub MainMenu_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not OK2Close Then
+        If Not OK2Close AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
             HideMe()
 

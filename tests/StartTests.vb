@@ -1,4 +1,5 @@
 Imports System.Diagnostics
+Imports System.Reflection
 Imports DrariTra
 
 <Collection("Windows")>
@@ -42,6 +43,10 @@ Public Class StartTests
                        f.Close()
                        Assert.False(f.IsDisposed)
                        Assert.False(f.Visible)
+                       ' A Windows shutdown or logoff is not held up.
+                       Dim eShutdown As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+                       GetType(Form).GetMethod("OnFormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {eShutdown})
+                       Assert.False(eShutdown.Cancel)
                        f.cmExit.PerformClick()
                        Assert.True(f.IsDisposed)
                    End Sub)
