@@ -52,8 +52,8 @@ Public Class ShowProgress
 
         lblProgress.Text = sProgress
         pbProgress.Maximum = iMax
-        ' The bar's range runs from the starting value given here up to iMax.
-        pbProgress.Minimum = iCurrent
+        ' The bar starts at the value given here.
+        pbProgress.Value = iCurrent
 
         Application.DoEvents()
     End Sub

@@ -22,6 +22,19 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Public Sub ProgressWindowStartsAtTheCountGivenToInit()
+        Ui.RunOnUi(Sub()
+                       Using p As New ShowProgress
+                           p.Init("Update", "Download", "Downloading", 100, 40)
+                           p.UpdateProgress("Downloading", 20)
+                           p.UpdateProgress("Downloading", 90)
+                           p.Init("Update", "Download", "Downloading", 100, 0)
+                           Assert.Equal(0, p.pbProgress.Value)
+                       End Using
+                   End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AFailedDownloadIsTold()
         Dim sServed As String = Path.Combine(Environment.GetEnvironmentVariable("FTP_FOLDER"), "DrariTraUpdate.exe")
         File.Move(sServed, sServed & ".away")
