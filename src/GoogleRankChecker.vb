@@ -89,7 +89,7 @@ Public Class GoogleRankChecker
                     Me.bRankingStarted = True
                     Me.Pause(dtrRankList.WaitTime)
                     RaiseEvent RankCheckUpdate(RankListIndex, dtRankList.Rows.Count)
-                    IE.Navigate("http://www.google.com/search?as_qdr=all&as_q=" & SearchText.Replace("  ", " ").Replace(" ", "+").Replace("#", "%23"))
+                    IE.Navigate("http://www.google.com/search?as_qdr=all&as_q=" & SearchText.Replace("%", "%25").Replace("+", "%2B").Replace("&", "%26").Replace("  ", " ").Replace(" ", "+").Replace("#", "%23"))
                     RankListIndex += 1
                 Else
                     bFinishedRanking = True
@@ -136,7 +136,7 @@ Public Class GoogleRankChecker
                 If bFinishedRanking = False Then
                     Dim Count As Integer = GetGoogleLinks()
                     GetRanking()
-                    SaveResults()
+                    If Count >= 0 Then SaveResults()
                     GetNextGooglePage()
                 Else
                     RaiseEvent RankCheckFinished()
@@ -167,6 +167,7 @@ Public Class GoogleRankChecker
             Next
         Catch ex As Exception
             MessageBox.Show(ex.Message, "GetGoogleLinks", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            RankNumber = -1
         End Try
         Return RankNumber
     End Function
@@ -222,6 +223,10 @@ Public Class GoogleRankChecker
     End Function
 
     Private Sub oRankData_GetListingSearchTextCompleted(ByVal sender As Object, ByVal e As DrariTra.SecureBrowserServiceLive.GetListingSearchTextCompletedEventArgs) Handles oRankData.GetListingSearchTextCompleted
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message, "GetListingSearchText", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         dtRankList = e.Result
         GetNextGooglePage()
     End Sub

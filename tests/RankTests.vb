@@ -34,6 +34,39 @@ Public Class RankTests
     End Sub
 
     <Fact>
+    Public Sub AResultPageWithoutTheResultListIsToldAndNotSent()
+        Dim iBefore As Integer = Results.Length
+        Ui.RunOnUi(Sub()
+                       Dim oMessages As List(Of String) = Ui.AnswerMessageBoxes()
+                       Dim oRank As New GoogleRankChecker("agent3")
+                       Dim bFinished As Boolean = False
+                       AddHandler oRank.RankCheckFinished, Sub() bFinished = True
+                       oRank.StartProcess()
+                       Assert.True(Ui.PumpUntil(Function() bFinished, 60), String.Join("; ", oMessages))
+                       Assert.Single(oMessages)
+                   End Sub)
+        Assert.Empty(Results.Skip(iBefore))
+    End Sub
+
+    <Fact>
+    Public Sub AFailedListingCallIsTold()
+        Dim oSettings As Global.DrariTra.My.MySettings = Global.DrariTra.My.MySettings.Default
+        Dim sService As String = oSettings.DrariTra_SecureBrowserServiceLive_Browser_x0020_Settings_x0020_Service
+        oSettings("DrariTra_SecureBrowserServiceLive_Browser_x0020_Settings_x0020_Service") = "http://localhost:9/BrowserSettingsService.asmx"
+        Try
+            Ui.RunOnUi(Sub()
+                           Dim oMessages As List(Of String) = Ui.AnswerMessageBoxes()
+                           Dim oRank As New GoogleRankChecker("agent1")
+                           oRank.StartProcess()
+                           Assert.True(Ui.PumpUntil(Function() oMessages.Count > 0))
+                           Assert.NotEmpty(Assert.Single(oMessages))
+                       End Sub)
+        Finally
+            oSettings("DrariTra_SecureBrowserServiceLive_Browser_x0020_Settings_x0020_Service") = sService
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub NoListingsIsTold()
         Ui.RunOnUi(Sub()
                        Dim oMessages As List(Of String) = Ui.AnswerMessageBoxes()
