@@ -10,6 +10,10 @@ Public Class SearchParser
         Dim sCity As String = ""
         Dim sZip As String = ""
         Dim sTemp As String = Extensions.Clean(tb.Text, Extensions.LimitTypes.Custom, "abcdefghijklmnopqrstuvwxyz0123456789 ")
+        ' A state name of more than one word, typed last, stands as its code.
+        For Each sName As String In StateNames.Split("|")
+            If sName.Contains(" ") Then sTemp = Text.RegularExpressions.Regex.Replace(sTemp, "\b" & sName.Split(",")(0) & "\s*$", sName.Split(",")(1).ToUpper, Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Next
         If sTemp.Length = 0 Then
             sReply = "http://www.homesearch.example/homes-for-sale/"
         Else

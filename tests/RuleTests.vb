@@ -9,6 +9,7 @@ Public Class RuleTests
     <InlineData("tx", "http://www.homesearch.example/homes-for-sale/tx/", "TX")>
     <InlineData("Springfield, IL", "http://www.homesearch.example/homes-for-sale/IL/Springfield/", "Springfield, IL")>
     <InlineData("san DIEGO", "http://www.homesearch.example/homes-for-sale/san-DIEGO/", "San Diego")>
+    <InlineData("albany, new york", "http://www.homesearch.example/homes-for-sale/NY/albany/", "Albany, NY")>
     <InlineData("92501", "http://www.homesearch.example/homes-for-sale/92501/[pn]/", "92501")>
     <InlineData("", "http://www.homesearch.example/homes-for-sale/", "")>
     Public Sub SearchPathIsBuiltFromTheTypedPlace(ByVal Typed As String, ByVal Address As String, ByVal Tidied As String)
