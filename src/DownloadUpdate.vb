@@ -64,7 +64,7 @@ Public Class DownloadUpdate
     Public Function NeedsUpdate(ByVal Beta As Boolean) As Boolean
         Dim CurrentVersion As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor.ToString("00") & "." & My.Application.Info.Version.Build.ToString("00") & "." & My.Application.Info.Version.Revision.ToString("00")
         Dim LiveVersion As String = GetCurrentVersion(Beta)
-        If LiveVersion > CurrentVersion Then
+        If New Version(LiveVersion) > New Version(CurrentVersion) Then
             Return True
         Else
             Return False
@@ -155,10 +155,11 @@ End Class
         ''' <returns>Random integer</returns>
         ''' <remarks></remarks>
         <System.Runtime.CompilerServices.Extension()> _
-        Public Function RandomNumber(ByRef InputInteger As Integer, ByVal MinNumber As Integer, Optional ByVal MaxNumber As Integer = 0) As Integer
+        Public Function RandomNumber(ByRef InputInteger As Integer, ByVal MinNumber As Integer, Optional ByVal MaxNumber As Integer = Integer.MaxValue - 1) As Integer
             Dim randomNumberGenerator As System.Security.Cryptography.RNGCryptoServiceProvider = New System.Security.Cryptography.RNGCryptoServiceProvider()
             Dim randomBytes(4) As Byte
             randomNumberGenerator.GetBytes(randomBytes)
+            randomNumberGenerator.Dispose()
             Dim seed As Integer = BitConverter.ToInt32(randomBytes, 0)
             Dim r As New Random(seed)
             InputInteger = r.Next(MinNumber, MaxNumber + 1)

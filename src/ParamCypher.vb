@@ -123,7 +123,7 @@ Public Class ParamCypher
                                                         Dim iLoop As Integer
                                                         Dim sTempParams() As String
                                                         For iLoop = 0 To sTempItems.Length - 1
-                                                            sTempParams = Split(sTempItems(iLoop), "=")
+                                                            sTempParams = Split(sTempItems(iLoop), "=", 2)
                                                             If sTempParams.Length = 2 Then
                                                                 cParams.Add(sTempParams(0), sTempParams(1))
                                                             End If
