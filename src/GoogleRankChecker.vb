@@ -101,6 +101,7 @@ Public Class GoogleRankChecker
                 End If
             Else
                 MessageBox.Show("No Listings To Rank", "DorvaVo.com Bar", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                RaiseEvent RankCheckFinished()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "GetNextGooglePage", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -225,6 +226,7 @@ Public Class GoogleRankChecker
     Private Sub oRankData_GetListingSearchTextCompleted(ByVal sender As Object, ByVal e As DrariTra.SecureBrowserServiceLive.GetListingSearchTextCompletedEventArgs) Handles oRankData.GetListingSearchTextCompleted
         If e.Error IsNot Nothing Then
             MessageBox.Show(e.Error.Message, "GetListingSearchText", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            RaiseEvent RankCheckFinished()
             Exit Sub
         End If
         dtRankList = e.Result

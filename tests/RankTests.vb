@@ -57,8 +57,10 @@ Public Class RankTests
             Ui.RunOnUi(Sub()
                            Dim oMessages As List(Of String) = Ui.AnswerMessageBoxes()
                            Dim oRank As New GoogleRankChecker("agent1")
+                           Dim bFinished As Boolean = False
+                           AddHandler oRank.RankCheckFinished, Sub() bFinished = True
                            oRank.StartProcess()
-                           Assert.True(Ui.PumpUntil(Function() oMessages.Count > 0))
+                           Assert.True(Ui.PumpUntil(Function() bFinished))
                            Assert.NotEmpty(Assert.Single(oMessages))
                        End Sub)
         Finally
@@ -71,9 +73,11 @@ Public Class RankTests
         Ui.RunOnUi(Sub()
                        Dim oMessages As List(Of String) = Ui.AnswerMessageBoxes()
                        Dim oRank As New GoogleRankChecker("agent2")
+                       Dim bFinished As Boolean = False
+                       AddHandler oRank.RankCheckFinished, Sub() bFinished = True
                        oRank.StartProcess()
-                       Assert.True(Ui.PumpUntil(Function() oMessages.Count > 0))
-                       Assert.Equal("No Listings To Rank", oMessages(0))
+                       Assert.True(Ui.PumpUntil(Function() bFinished))
+                       Assert.Equal("No Listings To Rank", Assert.Single(oMessages))
                    End Sub)
     End Sub
 
