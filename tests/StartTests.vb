@@ -54,24 +54,18 @@ Public Class StartTests
 
     <Fact>
     Public Sub NoConnectionIsToldAndTheProgramEnds()
-        Dim oSettings As Global.DrariTra.My.MySettings = Global.DrariTra.My.MySettings.Default
-        Dim sService As String = oSettings.DrariTra_Securei2Service_Securei2WebService
-        oSettings("DrariTra_Securei2Service_Securei2WebService") = "http://localhost:9/Securei2Service.asmx"
-        Try
-            Ui.RunOnUi(Sub()
-                           Dim oMessages As List(Of String) = Ui.AnswerMessageBoxes()
-                           Dim f As New MainMenu
-                           Try
-                               f.Show()
-                           Catch ex As ObjectDisposedException
-                               ' Load ended the program, so Show finds its window gone.
-                           End Try
-                           Assert.Equal("HomeSearch Rank Checker needs an internet connection to check ranking.", Assert.Single(oMessages))
-                           Assert.True(f.IsDisposed)
-                       End Sub)
-        Finally
-            oSettings("DrariTra_Securei2Service_Securei2WebService") = sService
-        End Try
+        Ui.WithSetting("DrariTra_Securei2Service_Securei2WebService", "http://localhost:9/Securei2Service.asmx",
+                       Sub() Ui.RunOnUi(Sub()
+                                            Dim oMessages As List(Of String) = Ui.AnswerMessageBoxes()
+                                            Dim f As New MainMenu
+                                            Try
+                                                f.Show()
+                                            Catch ex As ObjectDisposedException
+                                                ' Load ended the program, so Show finds its window gone.
+                                            End Try
+                                            Assert.Equal("HomeSearch Rank Checker needs an internet connection to check ranking.", Assert.Single(oMessages))
+                                            Assert.True(f.IsDisposed)
+                                        End Sub))
     End Sub
 
 End Class

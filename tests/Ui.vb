@@ -35,6 +35,18 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>Runs Body with the program's setting Name set to Value, then sets it back.</summary>
+    Public Sub WithSetting(ByVal Name As String, ByVal Value As String, ByVal Body As Action)
+        Dim oSettings As Global.DrariTra.My.MySettings = Global.DrariTra.My.MySettings.Default
+        Dim oKept As Object = oSettings(Name)
+        oSettings(Name) = Value
+        Try
+            Body()
+        Finally
+            oSettings(Name) = oKept
+        End Try
+    End Sub
+
     Private ReadOnly oWork As New Concurrent.BlockingCollection(Of Action)
     Private oUiThread As Thread
     Private ReadOnly oTimers As New List(Of Windows.Forms.Timer)
