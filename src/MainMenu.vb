@@ -33,7 +33,7 @@ Public Class MainMenu
     Dim WithEvents RankCheck As GoogleRankChecker
     Dim LastRankCheck As Date = #1/1/1980 8:00:00 AM#
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Mono raises Load again each time ShowInTaskbar re-creates the window: start only once.
         If sAppVersion <> "" Then Exit Sub
 
@@ -90,14 +90,10 @@ Public Class MainMenu
         If Not OK2Close AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
             HideMe()
-
-            If e.CloseReason = CloseReason.UserClosing Then
-
-            End If
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmLiveUpdate.Click
+    Private Sub cmLiveUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmLiveUpdate.Click
         DownloadUpdate()
     End Sub
 
@@ -357,7 +353,7 @@ Public Class MainMenu
         t.Enabled = True
     End Sub
 
-    Private Sub RankCheck_RankCheckUpdate1(ByVal Current As Integer, ByVal Total As Integer) Handles RankCheck.RankCheckUpdate
+    Private Sub RankCheck_RankCheckUpdate(ByVal Current As Integer, ByVal Total As Integer) Handles RankCheck.RankCheckUpdate
         AuthenticationMessage(My.Settings.ProductName & " is checking " & _
                               Current + 1 & " of " & Total & " listings.", _
                               My.Settings.ProductLabel, ToolTipIcon.Info)
