@@ -25,12 +25,11 @@ Public Class SearchParser
                 Select Case sLocationTypes(iPtr)
                     Case "s"
                         sState = sLocations(iPtr)
-                        Dim sTempState As String = sState
                         If sState.Length > 2 Then
                             Dim sStateNames() As String = StateNames.Split("|")
-                            For Each sTort As String In sStateNames
-                                If sTort.ToLower.StartsWith(sState.ToLower & ",") Then
-                                    sState = sTort.ToLower.Replace(sState.ToLower & ",", "").ToUpper
+                            For Each sStateName As String In sStateNames
+                                If sStateName.ToLower.StartsWith(sState.ToLower & ",") Then
+                                    sState = sStateName.ToLower.Replace(sState.ToLower & ",", "").ToUpper
                                     Exit For
                                 End If
                             Next
