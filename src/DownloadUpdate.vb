@@ -21,17 +21,16 @@ Public Class DownloadUpdate
 
     Public Function DownloadUpdate(Optional UseBeta As Boolean = False) As Boolean
         Try
-            Dim sResponse As String = ""
             Dim oFTP As New FTP(My.Settings.UpdateFTPHost, "", "<FTP_USER>", "<FTP_PASSWORD>", 21, True, "Update " & My.Settings.ProductName, "Download Update Tools", Nothing)
             Dim sBeta As String = ""
             If UseBeta = True Then
                 sBeta = "/beta"
             End If
             Dim FileName As String = "DrariTraUpdate.exe"
-            Dim FullFilePath As String = My.Application.Info.DirectoryPath & "\" & "DrariTraUpdate.exe"
+            Dim FullFilePath As String = My.Application.Info.DirectoryPath & "\" & FileName
             oFTP.DownloadFile(FileName, FullFilePath, False, "", False, False)
             Threading.Thread.Sleep(1000)
-            Dim oProcess As Process = Process.Start(FullFilePath, sBeta)
+            Process.Start(FullFilePath, sBeta)
             Return True
 
         Catch ex As Exception
@@ -274,7 +273,7 @@ End Class
                 If Text.Length > Length Then
                     oSB = oSB.Substring(0, (Length - 3)) & "..."
                 End If
-                Return CStr(oSB)
+                Return oSB
             Catch ex As Exception
                 Return ""
             End Try
@@ -354,7 +353,7 @@ End Class
 
             Dim array() As Char = value.ToCharArray()
             array(0) = array(0).ToString.ToUpper
-            Return Convert.ToString(New String(array))
+            Return New String(array)
         End Function
 
         <System.Runtime.CompilerServices.Extension()> _
@@ -438,7 +437,7 @@ End Class
                 End If
             Next
 
-            Return CStr(oClean)
+            Return oClean
         End Function
 
         ''' <summary>

@@ -111,8 +111,6 @@ Public Class GoogleRankChecker
     Public Sub Pause(ByVal DelaySeconds As Integer)
         ' Web pages load too quickly into the browser, so wait between
         ' searches to keep the pace slower.
-        DelaySeconds = DelaySeconds
-
         Dim EndTime As DateTime = Now.AddSeconds(DelaySeconds)
         Do While Now <= EndTime
             Application.DoEvents()      ' Allow other events to fire while waiting.
@@ -178,31 +176,31 @@ Public Class GoogleRankChecker
         Try
             For Each item As HTMLAnchorElement In Links
                 RankCount += 1
-                If CType(item, HTMLAnchorElement).href.ToLower.Contains("dorvavo.com") AndAlso
+                If item.href.ToLower.Contains("dorvavo.com") AndAlso
                     dtrRankList.RankTaro = 0 Then
                     dtrRankList.RankTaro = CType(RankCount, String)
                     dtrRankList.RankURL = item.href
                 End If
 
-                If CType(item, HTMLAnchorElement).href.ToLower.Contains("www.realtor.com") AndAlso
+                If item.href.ToLower.Contains("www.realtor.com") AndAlso
                     dtrRankList.RankRealtor = 0 Then
                     dtrRankList.RankRealtor = CType(RankCount, String)
                     dtrRankList.RankURL = item.href
                 End If
 
-                If CType(item, HTMLAnchorElement).href.ToLower.Contains("www.trulia.com") AndAlso
+                If item.href.ToLower.Contains("www.trulia.com") AndAlso
                     dtrRankList.RankTrulia = 0 Then
                     dtrRankList.RankTrulia = CType(RankCount, String)
                     dtrRankList.RankURL = item.href
                 End If
 
-                If CType(item, HTMLAnchorElement).href.ToLower.Contains("www.zillow.com") AndAlso
+                If item.href.ToLower.Contains("www.zillow.com") AndAlso
                     dtrRankList.RankZillow = 0 Then
                     dtrRankList.RankZillow = CType(RankCount, String)
                     dtrRankList.RankURL = item.href
                 End If
 
-                If CType(item, HTMLAnchorElement).href.ToLower.Contains("www.homes.com") AndAlso
+                If item.href.ToLower.Contains("www.homes.com") AndAlso
                     dtrRankList.RankHomes = 0 Then
                     dtrRankList.RankHomes = CType(RankCount, String)
                     dtrRankList.RankURL = item.href

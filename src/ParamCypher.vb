@@ -54,7 +54,6 @@ Public Class ParamCypher
         Dim iCRC As Integer = 0
         Dim cItem As KeyValuePair(Of String, String)
         Dim objRC4 As New RC4Crypt
-        Dim sTempString As String
         Dim iPtr As Integer
         Dim dTTL As DateTime
         If TTL = #12/31/9999# Then
@@ -73,8 +72,7 @@ Public Class ParamCypher
             iCRC += Asc(sParamString.Substring(iPtr, 1))
         Next
         sParamString &= iCRC & sParamTerm
-        sTempString = objRC4.Encrypt(sParamString, objRC4.EncryptCode)
-        Return sTempString
+        Return objRC4.Encrypt(sParamString, objRC4.EncryptCode)
 
     End Function
 
@@ -115,7 +113,7 @@ Public Class ParamCypher
 
                                             dTempTTL = DateTime.FromOADate(CDbl(sTTLArray(1)))
                                             If Not dTempTTL = #12/30/1899# Then
-                                                If DateDiff(DateInterval.Day, CType(dTempTTL, DateTime), System.DateTime.Today) <= 0 Then
+                                                If DateDiff(DateInterval.Day, dTempTTL, System.DateTime.Today) <= 0 Then
 
                                                     Try
                                                         Dim sTempItems() As String

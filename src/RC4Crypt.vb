@@ -66,7 +66,7 @@ Public Class RC4Crypt
             aLngSBox(y) = lngTemp
         Next
 
-        'reset these vars1
+        'reset these vars
         k = 0
         y = 0
 
